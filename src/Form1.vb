@@ -1013,7 +1013,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub textbox1_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub textbox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
 
         If e.Control AndAlso e.KeyCode = Keys.Space Then
 
@@ -1319,11 +1319,7 @@ Public Class Form1
 
     Private Sub すべて選択ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles すべて選択ToolStripMenuItem.Click
 
-        If TextBox1.SelectionLength > 0 Then
-
-            TextBox1.SelectAll()
-
-        End If
+        TextBox1.SelectAll()
 
     End Sub
 
