@@ -1205,7 +1205,7 @@ Public Class Form1
             ' Order must match Kaigyou: 0 = CRLF, 1 = CR, 2 = LF.
             Dim Kig() As String = {vbCrLf, vbCr, vbLf}
 
-            Return Replace(TextBox1.Text, vbLf, Kig(Kaigyou))
+            Return Replace(Replace(TextBox1.Text, vbCrLf, vbLf), vbLf, Kig(Kaigyou))
 
         End Get
     End Property
@@ -1381,10 +1381,6 @@ Public Class Form1
             End If
 
             lastEnterTime = current
-
-            If e.KeyChar = ControlChars.Cr Then
-                e.KeyChar = ControlChars.Lf
-            End If
 
         End If
 
