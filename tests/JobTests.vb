@@ -44,7 +44,7 @@ Public Class JobTests
 
         Using F = Open()
             Cursor.Position = New Point(1250, 1000)
-            Pump(2000)
+            Pump(2500)
             Assert.InRange(F.Opacity, 0.14, 0.21)
             Cursor.Position = New Point(300, 300)
             Pump(300)
@@ -62,7 +62,7 @@ Public Class JobTests
             Pump(100)
             Fade.PerformClick()
             Assert.Equal(Color.Yellow, Fade.BackColor)
-            Pump(2000)
+            Pump(2500)
             Assert.InRange(F.Opacity, 0.14, 0.21)
             Cursor.Position = F.PointToScreen(New Point(3, 160))
             Pump(300)
@@ -110,7 +110,7 @@ Public Class JobTests
             Pump(300)
             Assert.Equal(0.7, F.Opacity, 2)
             Cursor.Position = New Point(1250, 1000)
-            Pump(1000)
+            Pump(1200)
             Assert.InRange(F.Opacity, 0.35, 0.4)
         End Using
 

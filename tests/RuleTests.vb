@@ -111,31 +111,32 @@ Public Class RuleTests
 
     End Sub
 
+    ''' <summary>Closes with ✕, giving Reply to any prompt; returns how many prompts there were.</summary>
+    Private Shared Function CloseAnswering(F As Form, Reply As String) As Integer
+
+        Dim Asked As Integer = 0
+        Dim T = Answer(Sub(D)
+                           Asked += 1
+                           Click(D, Reply)
+                       End Sub)
+        Press(F, "Button1")
+        Pump(300)
+        T.Dispose()
+        Return Asked
+
+    End Function
+
     <Fact>
     Public Sub NewMemoAsksOnCloseOnlyWhenItHasText()
 
-        Dim Asked As Integer = 0
-        Dim Reply = Function() Answer(Sub(D)
-                                          Asked += 1
-                                          Click(D, "No")
-                                      End Sub)
-
         Using F = Open()
-            Dim T = Reply()
-            Press(F, "Button1")
-            Pump(300)
-            T.Dispose()
-            Assert.Equal(0, Asked)
+            Assert.Equal(0, CloseAnswering(F, "No"))
             Assert.True(F.IsDisposed)
         End Using
 
         Using F = Open()
             Memo(F).Text = "unsaved"
-            Dim T = Reply()
-            Press(F, "Button1")
-            Pump(300)
-            T.Dispose()
-            Assert.Equal(1, Asked)
+            Assert.Equal(1, CloseAnswering(F, "No"))
             Assert.True(F.IsDisposed)
         End Using
 
@@ -145,29 +146,17 @@ Public Class RuleTests
     Public Sub OpenFileAsksOnCloseOnlyWhenChanged()
 
         Dim P = TempFile(Encoding.UTF8.GetBytes("a" & vbLf & "b"))
-        Dim Asked As Integer = 0
-        Dim Reply = Function() Answer(Sub(D)
-                                          Asked += 1
-                                          Click(D, "Yes")
-                                      End Sub)
 
         ' Other line endings alone are no change.
         Using F = Open()
             Drop(F, P)
-            Dim T = Reply()
-            Press(F, "Button1")
-            Pump(300)
-            T.Dispose()
-            Assert.Equal(0, Asked)
+            Assert.Equal(0, CloseAnswering(F, "Yes"))
         End Using
 
         Using F = Open()
             Drop(F, P)
             Memo(F).AppendText("c")
-            Dim T = Reply()
-            Press(F, "Button1")
-            T.Dispose()
-            Assert.Equal(1, Asked)
+            Assert.Equal(1, CloseAnswering(F, "Yes"))
             Assert.Equal("a" & vbCrLf & "bc", File.ReadAllText(P))
         End Using
 
