@@ -593,6 +593,8 @@ Public Class Form1
         MojiCode = Array.IndexOf({"UTF-8", "S-JIS"}, GetConfig("Code"))
 
         TextBox1.AllowDrop = True
+        ' Mono gives a TextBox its own ContextMenu, which would win over ContextMenuStrip1.
+        TextBox1.ContextMenu = Nothing
         If GetConfig("Font") = "" Then
 
             TextBox1.Font = New Font("Yu Gothic UI", 9.75)

@@ -402,7 +402,21 @@ Public Class JobTests
 
         Using F = Open()
             Dim M = Memo(F)
-            Dim Pick = Sub(Caption As String) M.ContextMenuStrip.Items.OfType(Of ToolStripMenuItem)().First(Function(I) I.Text = Caption).PerformClick()
+            Dim Pick = Sub(Caption As String)
+                           Dim P = M.PointToScreen(New Point(10, 10))
+                           Dim Shown As Boolean
+                           Dim Guard As New Timer With {.Interval = 500}
+                           AddHandler Guard.Tick, Sub()
+                                                      Guard.Dispose()
+                                                      Shown = M.ContextMenuStrip.Visible
+                                                      If Not Shown Then Process.Start("xdotool", "key Escape")
+                                                  End Sub
+                           Guard.Start()
+                           Xdo("mousemove " & P.X & " " & P.Y & " click 3")
+                           Pump(500)
+                           Assert.True(Shown)
+                           M.ContextMenuStrip.Items.OfType(Of ToolStripMenuItem)().First(Function(I) I.Text = Caption).PerformClick()
+                       End Sub
             M.Text = "abc def"
             M.Select(0, 0)
             Pick("すべて選択")
