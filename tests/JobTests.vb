@@ -404,6 +404,7 @@ Public Class JobTests
             Dim M = Memo(F)
             Dim Pick = Sub(Caption As String)
                            Dim P = M.PointToScreen(New Point(10, 10))
+                           ' Mono's own TextBox menu holds the message loop until it closes; Escape ends it.
                            Dim Shown As Boolean
                            Dim Guard As New Timer With {.Interval = 500}
                            AddHandler Guard.Tick, Sub()
