@@ -618,8 +618,8 @@ Public Class Form1
             Dim argPath As String = My.Application.CommandLineArgs(0)
             ' CRLF is replaced before lone CR so a pair does not become two breaks: "a CR LF b CR
             ' c" becomes "a LF b LF c", then every LF becomes CRLF, the only break a multiline
-            ' TextBox shows. The file is read with the default encoding whatever MojiCode holds.
-            Dim content As String = Replace(Replace(File.ReadAllText(argPath), vbCrLf, vbLf), vbCr, vbLf)
+            ' TextBox shows. The file is read with the encoding MojiCode holds, as on open.
+            Dim content As String = Replace(Replace(File.ReadAllText(argPath, If(MojiCode = 1, System.Text.Encoding.GetEncoding("Shift_JIS"), System.Text.Encoding.UTF8)), vbCrLf, vbLf), vbCr, vbLf)
 
             TextBox1.Text = Replace(content, vbLf, vbCrLf)
             MyCaption = Path.GetFileNameWithoutExtension(argPath)
@@ -884,7 +884,7 @@ Public Class Form1
 
             ' The file is re-read and normalised as on open before comparing, so differing line
             ' endings alone do not trigger the prompt.
-            Dim test As String = Replace(Replace(Replace(File.ReadAllText(CrtFilePath), vbCrLf, vbLf), vbCr, vbLf), vbLf, vbCrLf)
+            Dim test As String = Replace(Replace(Replace(File.ReadAllText(CrtFilePath, If(MojiCode = 1, System.Text.Encoding.GetEncoding("Shift_JIS"), System.Text.Encoding.UTF8)), vbCrLf, vbLf), vbCr, vbLf), vbLf, vbCrLf)
 
             If test <> TextBox1.Text Then
 
@@ -1180,8 +1180,6 @@ Public Class Form1
         sfd.Title = "保存先のファイルを選択してください"
 
 
-        ' The chosen file is written but not stored in CrtFilePath, and the caption stays as it
-        ' was.
         If sfd.ShowDialog() = DialogResult.OK Then
 
             If MojiCode = 1 Then
@@ -1195,6 +1193,8 @@ Public Class Form1
 
             End If
 
+            MyCaption = Path.GetFileNameWithoutExtension(sfd.FileName)
+            CrtFilePath = sfd.FileName
 
         End If
 

@@ -16,25 +16,31 @@ Public Class JobTests
     <Fact>
     Public Sub Job01_StartsBesideTheCursorAndWithTheFileOfItsArgument()
 
-        Dim Close As Rectangle
+        Dim Close, Copy As Rectangle
 
         Using F = Open()
             Assert.Equal(New Point(280, 280), F.Location)
             Assert.Equal("part", F.Text)
             Assert.Equal("スケルメモ", Ctl(Of GroupBox)(F, "GroupBox1").Text)
             Close = Ctl(Of Button)(F, "Button1").Bounds
+            Copy = Ctl(Of Button)(F, "Button4").Bounds
         End Using
 
-        Dim Memo = TempFile(Encoding.UTF8.GetBytes("from the command line"))
+        ' The file is read in the remembered encoding, so it shows as written and ✕ finds it unchanged.
+        File.WriteAllText(Ini, "Code" & vbTab & "S-JIS")
+        Dim Memo = TempFile(SJIS.GetBytes("日本語" & vbCr & "メモ" & vbLf & "終"))
         Dim Name = Path.GetFileNameWithoutExtension(Memo)
         Dim Exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "part.exe")
         Dim Run = Process.Start(New ProcessStartInfo(Process.GetCurrentProcess().MainModule.FileName, """" & Exe & """ """ & Memo & """") With {.UseShellExecute = False})
 
         ' The window carries the file's name; its ✕ closes it and ends the program.
         Xdo("search --sync --name ^" & Name & "$")
+        Xdo("mousemove " & (280 + Copy.X + 10) & " " & (280 + Copy.Y + 10) & " click 1")
+        Dim Copied = Clipboard.GetText()
         Xdo("mousemove " & (280 + Close.X + 10) & " " & (280 + Close.Y + 10) & " click 1")
         Dim Ended = Run.WaitForExit(10000)
         If Not Ended Then Run.Kill()
+        Assert.Equal("日本語" & vbCrLf & "メモ" & vbCrLf & "終", Copied)
         Assert.True(Ended)
 
     End Sub
@@ -354,6 +360,13 @@ Public Class JobTests
             Item(F, "名前を付けて保存").PerformClick()
             Assert.Equal("現在の拡張子(*.md)", Offered)
             Assert.Equal(Encoding.UTF8.GetBytes("a" & vbLf & "b"), File.ReadAllBytes(Copy))
+
+            ' The memo is now the new file.
+            Assert.Equal(Path.GetFileNameWithoutExtension(Copy), Ctl(Of GroupBox)(F, "GroupBox1").Text)
+            Memo(F).AppendText("c")
+            Item(F, "上書き保存").PerformClick()
+            Assert.Equal(Encoding.UTF8.GetBytes("a" & vbLf & "bc"), File.ReadAllBytes(Copy))
+            Assert.Equal(Encoding.UTF8.GetBytes("a" & vbLf & "b"), File.ReadAllBytes(P))
         End Using
 
     End Sub

@@ -160,6 +160,13 @@ Public Class RuleTests
             Assert.Equal("a" & vbCrLf & "bc", File.ReadAllText(P))
         End Using
 
+        ' An unchanged file is re-read in the chosen encoding.
+        Using F = Open()
+            Item(F, "S-JIS").PerformClick()
+            Drop(F, TempFile(Encoding.GetEncoding("Shift_JIS").GetBytes("日本語")))
+            Assert.Equal(0, CloseAnswering(F, "No"))
+        End Using
+
     End Sub
 
 End Class
