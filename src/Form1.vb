@@ -709,7 +709,7 @@ Public Class Form1
         If m.Msg <> WM_NCHITTEST Then Return
 
         '座標を取得する
-        Dim screenPoint = New Point(m.LParam.ToInt32() And &HFFFF, m.LParam.ToInt32() >> 16) '諸説あり
+        Dim screenPoint = New Point((m.LParam.ToInt32() << 16) >> 16, m.LParam.ToInt32() >> 16) '諸説あり
         ' Only points over the form itself arrive here; where a child control covers the band,
         ' that control receives the hit test instead.
         Dim clientPoint As Point = PointToClient(screenPoint)
@@ -877,6 +877,9 @@ Public Class Form1
             If Res = vbYes Then
 
                 名前を付けて保存ToolStripMenuItem_Click(sender, e)
+
+                ' A cancelled save dialog leaves no file, and the memo stays open.
+                If CrtFilePath = "" Then Return
 
             End If
 

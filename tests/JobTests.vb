@@ -469,6 +469,17 @@ Public Class JobTests
             Assert.Equal("new", File.ReadAllText(P))
         End Using
 
+        ' Cancelling the save dialog keeps the memo open.
+        Using F = Open()
+            Memo(F).Text = "new"
+            Answer(Sub(D)
+                       Answer(Sub(S) Click(S, "Cancel"))
+                       Click(D, "Yes")
+                   End Sub)
+            Press(F, "Button1")
+            Assert.False(F.IsDisposed)
+        End Using
+
     End Sub
 
     <Fact>
