@@ -14,10 +14,10 @@ Public Class Form1
 
     Private ConfigPath As String
     ''' <summary>
-    ''' Parallel to CnfIniData: the default for CnfDefault(i) is CnfIniData(i), and this order is
+    ''' Parallel to CnfIniData: the default for CnfKeys(i) is CnfIniData(i), and this order is
     ''' the order of lines in the .ini. A new key needs an entry in both.
     ''' </summary>
-    Private CnfDefault() As String = {"MinOpacity", "MaxOpacity", "TopMost", "Location", "AncX", "AncY", "SizeX", "SizeY", "Dark", "Font", "FontSize", "Kaigyou", "Code"}
+    Private CnfKeys() As String = {"MinOpacity", "MaxOpacity", "TopMost", "Location", "AncX", "AncY", "SizeX", "SizeY", "Dark", "Font", "FontSize", "Kaigyou", "Code"}
     Private CnfIniData() As String = {"20", "100", "OFF", "OFF", "", "", "", "", "OFF", "Yu Gothic UI", "9.75", "CRLF", "UTF-8"}
 
     Private ConfigList As List(Of String)
@@ -256,7 +256,7 @@ Public Class Form1
     ''' equals the current SelectColor. Changing SelectColor therefore makes it read False, which is
     ''' why the theme handlers read it before the change and write it back after.
     ''' </summary>
-    Private Property TgrFeedOut As Boolean
+    Private Property TgrFadeOut As Boolean
 
         Set(value As Boolean)
 
@@ -477,7 +477,7 @@ Public Class Form1
         Dim CnfPath As String = CurrentDirectory & "\" & ThisName & ".ini"
         If File.Exists(CnfPath) Then ConfigPath = CnfPath
 
-        ConfigList = CnfDefault.ToList
+        ConfigList = CnfKeys.ToList
         ConfigData = CnfIniData.ToList
 
         If ConfigPath <> "" Then
@@ -487,7 +487,7 @@ Public Class Form1
             For i As Integer = 0 To lst.Length - 1
 
                 ' Only the first two fields count: lines without a tab are skipped and anything
-                ' after a second tab is dropped. Keys not in CnfDefault are ignored; missing keys
+                ' after a second tab is dropped. Keys not in CnfKeys are ignored; missing keys
                 ' keep their defaults.
                 Dim Tmp() As String = Split(lst(i), vbTab)
 
@@ -766,7 +766,7 @@ Public Class Form1
     System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
 
         ' Any mouse movement over the form cancels a forced fade, as Button9's tooltip says.
-        If TgrFeedOut Then TgrFeedOut = False
+        If TgrFadeOut Then TgrFadeOut = False
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
 
@@ -786,7 +786,7 @@ Public Class Form1
     Private Sub GroupBox1_MouseMove(ByVal sender As Object, ByVal e As _
     System.Windows.Forms.MouseEventArgs) Handles GroupBox1.MouseMove
 
-        If TgrFeedOut Then TgrFeedOut = False
+        If TgrFadeOut Then TgrFadeOut = False
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
 
@@ -833,11 +833,11 @@ Public Class Form1
         ' Cursor over the form with forced fade: keep fading. Cursor over it otherwise: jump to
         ' the visible opacity. Cursor away: fade and drop the forced flag, so the next return
         ' shows the window.
-        If IsCursorOnForm(Me) And TgrFeedOut Then
+        If IsCursorOnForm(Me) And TgrFadeOut Then
 
             TpKiemono.Invoke()
 
-        ElseIf IsCursorOnForm(Me) And (Not TgrFeedOut) Then
+        ElseIf IsCursorOnForm(Me) And (Not TgrFadeOut) Then
 
             TpExist.Invoke()
 
@@ -845,7 +845,7 @@ Public Class Form1
 
             TpKiemono.Invoke()
 
-            If TgrFeedOut Then TgrFeedOut = False
+            If TgrFadeOut Then TgrFadeOut = False
 
         End If
 
@@ -887,9 +887,9 @@ Public Class Form1
 
             ' The file is re-read and normalised as on open before comparing, so differing line
             ' endings alone do not trigger the prompt.
-            Dim test As String = Replace(Replace(Replace(File.ReadAllText(CrtFilePath, If(MojiCode = 1, System.Text.Encoding.GetEncoding("Shift_JIS"), System.Text.Encoding.UTF8)), vbCrLf, vbLf), vbCr, vbLf), vbLf, vbCrLf)
+            Dim content As String = Replace(Replace(Replace(File.ReadAllText(CrtFilePath, If(MojiCode = 1, System.Text.Encoding.GetEncoding("Shift_JIS"), System.Text.Encoding.UTF8)), vbCrLf, vbLf), vbCr, vbLf), vbLf, vbCrLf)
 
-            If test <> TextBox1.Text Then
+            If content <> TextBox1.Text Then
 
                 Dim Res As MsgBoxResult = MsgBox("データは変更されています" & vbCrLf & "保存しますか？", MsgBoxStyle.YesNo, "確認")
 
@@ -1002,9 +1002,9 @@ Public Class Form1
 
         ' Read before the theme change, because the new SelectColor would make the getter return
         ' False.
-        Dim Tmp As Boolean = TgrFeedOut
+        Dim Tmp As Boolean = TgrFadeOut
         TgrDarkMode = False
-        TgrFeedOut = Tmp
+        TgrFadeOut = Tmp
 
 
     End Sub
@@ -1012,18 +1012,18 @@ Public Class Form1
     Private Sub ダークモードToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ダークモードToolStripMenuItem.Click
 
 
-        Dim Tmp As Boolean = TgrFeedOut
+        Dim Tmp As Boolean = TgrFadeOut
         TgrDarkMode = True
-        TgrFeedOut = Tmp
+        TgrFadeOut = Tmp
 
     End Sub
 
-    Private Sub textbox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
+    Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
 
         If e.Control AndAlso e.KeyCode = Keys.Space Then
 
 
-            TgrFeedOut = Not TgrFeedOut
+            TgrFadeOut = Not TgrFadeOut
             e.SuppressKeyPress = True ' キーイベントを抑制
 
 
@@ -1034,7 +1034,7 @@ Public Class Form1
 
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
 
-        TgrFeedOut = Not TgrFeedOut
+        TgrFadeOut = Not TgrFadeOut
 
     End Sub
 
@@ -1101,22 +1101,22 @@ Public Class Form1
         ' ダイアログを表示する
         If ofd.ShowDialog() = DialogResult.OK Then
 
-            Dim ver As String = ""
+            Dim content As String = ""
             ' Index 1 reads as Shift_JIS; otherwise ReadAllText detects a byte order mark and
             ' falls back to UTF-8.
             If MojiCode = 1 Then
 
                 Dim shiftJISEnc As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
 
-                ver = Replace(Replace(File.ReadAllText(ofd.FileName, shiftJISEnc), vbCrLf, vbLf), vbCr, vbLf)
+                content = Replace(Replace(File.ReadAllText(ofd.FileName, shiftJISEnc), vbCrLf, vbLf), vbCr, vbLf)
 
             Else
 
-                ver = Replace(Replace(File.ReadAllText(ofd.FileName), vbCrLf, vbLf), vbCr, vbLf)
+                content = Replace(Replace(File.ReadAllText(ofd.FileName), vbCrLf, vbLf), vbCr, vbLf)
 
             End If
 
-            TextBox1.Text = Replace(ver, vbLf, vbCrLf)
+            TextBox1.Text = Replace(content, vbLf, vbCrLf)
             MyCaption = Path.GetFileNameWithoutExtension(ofd.FileName)
             CrtFilePath = ofd.FileName
 
@@ -1358,7 +1358,7 @@ Public Class Form1
 
         ' Resets only the in-memory lists; the .ini keeps its old content until SaveConfig runs
         ' again.
-        ConfigList = CnfDefault.ToList
+        ConfigList = CnfKeys.ToList
         ConfigData = CnfIniData.ToList
 
         TgrKotei = (UCase(GetConfig("Location")) = "ON")
@@ -1412,25 +1412,25 @@ Public Class Form1
         ' Only the first of several dropped files is opened.
         Dim fileNames As String() = DirectCast(e.Data.GetData(DataFormats.FileDrop), String())
         If fileNames Is Nothing = False AndAlso fileNames.Count <> 0 Then
-            Dim ver As String = ""
+            Dim content As String = ""
 
             If MojiCode = 1 Then
 
                 Dim shiftJISEnc As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
 
-                ver = Replace(Replace(File.ReadAllText(fileNames(0), shiftJISEnc), vbCrLf, vbLf), vbCr, vbLf)
+                content = Replace(Replace(File.ReadAllText(fileNames(0), shiftJISEnc), vbCrLf, vbLf), vbCr, vbLf)
 
             Else
 
-                ver = Replace(Replace(File.ReadAllText(fileNames(0)), vbCrLf, vbLf), vbCr, vbLf)
+                content = Replace(Replace(File.ReadAllText(fileNames(0)), vbCrLf, vbLf), vbCr, vbLf)
 
             End If
 
 
-            ver = Replace(ver, vbCrLf, vbLf)
-            ver = Replace(ver, vbCr, vbLf)
+            content = Replace(content, vbCrLf, vbLf)
+            content = Replace(content, vbCr, vbLf)
 
-            TextBox1.Text = Replace(ver, vbLf, vbCrLf)
+            TextBox1.Text = Replace(content, vbLf, vbCrLf)
             MyCaption = Path.GetFileNameWithoutExtension(fileNames(0))
             CrtFilePath = fileNames(0)
 
