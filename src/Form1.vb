@@ -38,7 +38,7 @@ Public Class Form1
 
         ' Booleans are stored as ON/OFF; Form1_Load compares TopMost and Dark case-sensitively and
         ' Location through UCase.
-        Dim TgrToString = Function(Tgt As Boolean) CStr(IIf(Tgt, "ON", "OFF"))
+        Dim TgrToString = Function(Tgt As Boolean) If(Tgt, "ON", "OFF")
         Dim CurrentDirectory As String = System.AppDomain.CurrentDomain.BaseDirectory
         Dim ThisFile As String = System.Reflection.Assembly.GetExecutingAssembly().Location
         Dim ThisName As String = Path.GetFileNameWithoutExtension(ThisFile)
@@ -69,16 +69,13 @@ Public Class Form1
         ' with its value.
         For i As Integer = 0 To ConfigList.Count - 1
 
-            Dim str As String = ConfigList(i) & vbTab & ConfigData(i)
-            lst.Add(str)
+            lst.Add(ConfigList(i) & vbTab & ConfigData(i))
 
         Next
 
         ' One key-TAB-value line per entry, joined with CRLF to match the Split on vbCrLf in
         ' Form1_Load.
-        Dim str2 As String = Join(lst.ToArray(), vbCrLf)
-
-        File.WriteAllText(ConfigPath, str2)
+        File.WriteAllText(ConfigPath, Join(lst.ToArray(), vbCrLf))
 
     End Sub
 
@@ -716,48 +713,47 @@ Public Class Form1
 
         ' Corners are tested before plain edges, so a point within 8 px of two edges resizes
         ' diagonally.
-        Dim bw As Integer = BORDER_WIDTH
         Dim cliWidth As Integer = ClientSize.Width
         Dim cliHeight As Integer = ClientSize.Height
 
 
         '左上隅
-        If clientPoint.X <= bw AndAlso clientPoint.Y <= bw Then
+        If clientPoint.X <= BORDER_WIDTH AndAlso clientPoint.Y <= BORDER_WIDTH Then
             m.Result = CType(HTTOPLEFT, IntPtr)
 
 
             '右上隅
-        ElseIf clientPoint.X >= (cliWidth - bw) AndAlso clientPoint.Y <= bw Then
+        ElseIf clientPoint.X >= (cliWidth - BORDER_WIDTH) AndAlso clientPoint.Y <= BORDER_WIDTH Then
             m.Result = CType(HTTOPRIGHT, IntPtr)
 
 
             '左下隅
-        ElseIf clientPoint.X <= bw AndAlso clientPoint.Y >= (cliHeight - bw) Then
+        ElseIf clientPoint.X <= BORDER_WIDTH AndAlso clientPoint.Y >= (cliHeight - BORDER_WIDTH) Then
             m.Result = CType(HTBOTTOMLEFT, IntPtr)
 
 
             '右下隅
-        ElseIf clientPoint.X >= (cliWidth - bw) AndAlso clientPoint.Y >= (cliHeight - bw) Then
+        ElseIf clientPoint.X >= (cliWidth - BORDER_WIDTH) AndAlso clientPoint.Y >= (cliHeight - BORDER_WIDTH) Then
             m.Result = CType(HTBOTTOMRIGHT, IntPtr)
 
 
             '左
-        ElseIf clientPoint.X <= bw Then
+        ElseIf clientPoint.X <= BORDER_WIDTH Then
             m.Result = CType(HTLEFT, IntPtr)
 
 
             '右
-        ElseIf clientPoint.X >= (cliWidth - bw) Then
+        ElseIf clientPoint.X >= (cliWidth - BORDER_WIDTH) Then
             m.Result = CType(HTRIGHT, IntPtr)
 
 
             '上
-        ElseIf clientPoint.Y <= bw Then
+        ElseIf clientPoint.Y <= BORDER_WIDTH Then
             m.Result = CType(HTTOP, IntPtr)
 
 
             '下
-        ElseIf clientPoint.Y >= (cliHeight - bw) Then
+        ElseIf clientPoint.Y >= (cliHeight - BORDER_WIDTH) Then
             m.Result = CType(HTBOTTOM, IntPtr)
         End If
     End Sub
@@ -905,7 +901,7 @@ Public Class Form1
 
         ' Settings are written only while 記憶 is on and before Close, so the saved position and
         ' size are the closing ones.
-        If TgrKioku = True Then SaveConfig()
+        If TgrKioku Then SaveConfig()
         Close()
 
     End Sub
@@ -1150,7 +1146,7 @@ Public Class Form1
 
     Private Sub 名前を付けて保存ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 名前を付けて保存ToolStripMenuItem.Click
 
-        Dim sfd As SaveFileDialog = New System.Windows.Forms.SaveFileDialog()
+        Dim sfd As New SaveFileDialog()
         Dim Def As String = "スケルメモ"
         Dim Ext As String = ".txt"
 
@@ -1167,10 +1163,7 @@ Public Class Form1
         ' FilterIndex 1 keeps it; ".md" puts "現在の拡張子(*.md)|*.md|" in front.
         If LCase(Ext) <> ".txt" Then
 
-            Dim Tmp1 As String = "現在の拡張子(*"
-            Tmp1 = Tmp1 & Ext & ")|*" & Ext & "|"
-
-            Tmp = Tmp1 & Tmp
+            Tmp = "現在の拡張子(*" & Ext & ")|*" & Ext & "|" & Tmp
 
         End If
 
@@ -1246,7 +1239,7 @@ Public Class Form1
         ' ダイアログを表示する
         If FontDialog1.ShowDialog() <> DialogResult.Cancel Then
 
-            TextBox1.Font() = FontDialog1.Font
+            TextBox1.Font = FontDialog1.Font
 
         End If
 
@@ -1411,7 +1404,7 @@ Public Class Form1
     Private Sub TextBox1_DragDrop(sender As Object, e As DragEventArgs) Handles TextBox1.DragDrop
         ' Only the first of several dropped files is opened.
         Dim fileNames As String() = DirectCast(e.Data.GetData(DataFormats.FileDrop), String())
-        If fileNames Is Nothing = False AndAlso fileNames.Count <> 0 Then
+        If fileNames IsNot Nothing AndAlso fileNames.Count <> 0 Then
             Dim content As String = ""
 
             If MojiCode = 1 Then
@@ -1426,9 +1419,6 @@ Public Class Form1
 
             End If
 
-
-            content = Replace(content, vbCrLf, vbLf)
-            content = Replace(content, vbCr, vbLf)
 
             TextBox1.Text = Replace(content, vbLf, vbCrLf)
             MyCaption = Path.GetFileNameWithoutExtension(fileNames(0))
