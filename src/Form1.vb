@@ -39,11 +39,11 @@ Public Class Form1
         ' Booleans are stored as ON/OFF; Form1_Load compares TopMost and Dark case-sensitively and
         ' Location through UCase.
         Dim TgrToString = Function(Tgt As Boolean) If(Tgt, "ON", "OFF")
-        Dim CurrentDirectory As String = System.AppDomain.CurrentDomain.BaseDirectory
+        Dim ProgramDirectory As String = System.AppDomain.CurrentDomain.BaseDirectory
         Dim ThisFile As String = System.Reflection.Assembly.GetExecutingAssembly().Location
         Dim ThisName As String = Path.GetFileNameWithoutExtension(ThisFile)
         ' The .ini sits next to the executable with the same base name.
-        ConfigPath = CurrentDirectory & "\" & ThisName & ".ini"
+        ConfigPath = ProgramDirectory & "\" & ThisName & ".ini"
 
         SetCnfDat("MinOpacity", MinOpacity)
         SetCnfDat("MaxOpacity", MaxOpacity)
@@ -461,7 +461,7 @@ Public Class Form1
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
 
-        Dim CurrentDirectory As String = System.AppDomain.CurrentDomain.BaseDirectory
+        Dim ProgramDirectory As String = System.AppDomain.CurrentDomain.BaseDirectory
         Dim ThisFile As String = System.Reflection.Assembly.GetExecutingAssembly().Location
         Dim ThisName As String = Path.GetFileNameWithoutExtension(ThisFile)
         MyCaption = ThisName
@@ -471,7 +471,7 @@ Public Class Form1
         '設定ファイルが無ければいったん空にする（何もしない）
         '新規設定は一切作らない
         ConfigPath = ""
-        Dim CnfPath As String = CurrentDirectory & "\" & ThisName & ".ini"
+        Dim CnfPath As String = ProgramDirectory & "\" & ThisName & ".ini"
         If File.Exists(CnfPath) Then ConfigPath = CnfPath
 
         ConfigList = CnfKeys.ToList
