@@ -5,8 +5,6 @@ Imports System.Text
 Public Class JobTests
     Implements IDisposable
 
-    Private Shared ReadOnly SJIS As Encoding = Encoding.GetEncoding("Shift_JIS")
-
     Public Sub Dispose() Implements IDisposable.Dispose
 
         File.Delete(Ini)

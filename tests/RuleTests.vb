@@ -163,7 +163,7 @@ Public Class RuleTests
         ' An unchanged file is re-read in the chosen encoding.
         Using F = Open()
             Item(F, "S-JIS").PerformClick()
-            Drop(F, TempFile(Encoding.GetEncoding("Shift_JIS").GetBytes("日本語")))
+            Drop(F, TempFile(SJIS.GetBytes("日本語")))
             Assert.Equal(0, CloseAnswering(F, "No"))
         End Using
 

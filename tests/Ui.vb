@@ -8,6 +8,7 @@ Imports System.Reflection
 Module Ui
 
     Public ReadOnly Ini As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "part.ini")
+    Public ReadOnly SJIS As Text.Encoding = Text.Encoding.GetEncoding("Shift_JIS")
 
     Public Function Open() As Form1
 
